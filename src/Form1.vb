@@ -186,7 +186,7 @@ Public Class Form1
 		HSB.HR = e.X
 		HSB.SG = 240 - e.Y
 		HSB.BB = Me.UDL.Value
-		Me.cColor(False) = HSB
+		Me.cColor.SetHSB(False) = HSB
 	End Sub
 
 #End Region
