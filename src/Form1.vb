@@ -28,6 +28,8 @@ Public Class Form1
 
 		'Add any initialization after the InitializeComponent() call
 
+		' The layout is in pixels (hue and saturation are palette pixels), so it is not scaled to the font.
+		Me.AutoScaleMode = AutoScaleMode.None
 		Me.TrackR.Tag = Me.UDR
 		Me.TrackG.Tag = Me.UDG
 		Me.TrackB.Tag = Me.UDB
