@@ -80,11 +80,11 @@ Public Class ClColor
         End Get
         Set(ByVal Value As Integer)
             m_Hue = Value
-            ' Only the native hue is re-read from the result. The native saturation and brightness
-            ' keep their earlier values, and the 0–240 saturation and brightness stay as set
-            ' rather than re-derived.
+            ' Only the native hue follows, from the value set, so a grey keeps the hue chosen. The
+            ' native saturation and brightness keep their earlier values, and the 0–240 saturation
+            ' and brightness stay as set rather than re-derived.
             m_Color = ModGen.ColorFromHSB(m_Hue, m_Saturation, m_Brightness, False)
-            m_NETHue = m_Color.GetHue
+            m_NETHue = CDec(CDec(m_Hue / CDec(240)) * CDec(360))
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -98,7 +98,7 @@ Public Class ClColor
         Set(ByVal Value As Integer)
             m_Saturation = Value
             m_Color = ModGen.ColorFromHSB(m_Hue, m_Saturation, m_Brightness, False)
-            m_NETSaturation = m_Color.GetSaturation
+            m_NETSaturation = CDec(m_Saturation / CDec(240))
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -126,9 +126,9 @@ Public Class ClColor
         Set(ByVal Value As Decimal)
             m_NETSaturation = Value
             ' Builds from all three native fields, so they must already describe the current
-            ' colour. Only the 0–240 saturation is re-derived, e.g. 0.5 gives 120.
+            ' colour. Only the 0–240 saturation follows, from the value set, e.g. 0.5 gives 120.
             m_Color = ModGen.ColorFromHSB(CSng(m_NETHue), CSng(m_NETSaturation), CSng(m_NETBrightness), True)
-            m_Saturation = CInt(CDec(m_Color.GetSaturation) * CDec(240))
+            m_Saturation = CInt(CDec(m_NETSaturation * CDec(240)))
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -142,7 +142,7 @@ Public Class ClColor
         Set(ByVal Value As Decimal)
             m_NETHue = Value
             m_Color = ModGen.ColorFromHSB(CSng(m_NETHue), CSng(m_NETSaturation), CSng(m_NETBrightness), True)
-            m_Hue = CInt(CDec(CDec(m_Color.GetHue) / CDec(360)) * CDec(240))
+            m_Hue = CInt(CDec(CDec(m_NETHue / CDec(360)) * CDec(240)))
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B

@@ -419,8 +419,11 @@ Public Class Form1
 
 	Private Sub DrawPaletteIcon(ByVal zx As Integer, ByVal zy As Integer)
 		Dim I As New Icon(Me.GetType, "Cross16.ico")
-		' Starting from a fresh clone of the palette erases the previous cross.
+		' Starting from a fresh clone of the palette erases the previous cross. The clone it
+		' replaces is disposed; the palette itself is kept.
+		Dim OldImage As Image = Me.PicPalette.Image
 		Me.PicPalette.Image = CType(Me.PaletteBmp.Clone, Image)
+		If Not OldImage Is Me.PaletteBmp Then OldImage.Dispose()
 		Dim g As Graphics = Graphics.FromImage(Me.PicPalette.Image)
 
 		' Moves the 16-pixel icon so its centre sits on the point. The clamp of -8..232 keeps that
@@ -435,13 +438,16 @@ Public Class Form1
 		g.DrawIcon(I, zx, zy)
 		Me.PicPalette.Invalidate()
 		g.Dispose()
+		I.Dispose()
 	End Sub
 
 	Private Sub BuildGrad(ByVal H As Integer, ByVal S As Integer)
 		' The gradient runs from white at the top, through the color at brightness 120, to black
 		' at 240.
 		Dim c1 As Color = ColorFromHSB(H, S, 120, False)
+		Dim OldImage As Image = Me.PicGrad.Image
 		Me.PicGrad.Image = New Bitmap(Me.PicGrad.Width, Me.PicGrad.Height)
+		If Not OldImage Is Nothing Then OldImage.Dispose()
 		Dim g As Graphics = Graphics.FromImage(Me.PicGrad.Image)
 		Dim rTop As New Rectangle(0, 0, Me.PicGrad.Width, 120)
 		' Starting at 119 overlaps the top band by one row, and the line redrawn at 119 covers the

@@ -35,6 +35,21 @@ Public Class ClColorTests
 		AssertInStep(c, R, G, B)
 	End Sub
 
+	' A hue set on a grey, or a saturation set on black, can't be read back from the colour; the
+	' other scale keeps it, so the next setter builds the colour chosen.
+	<Theory>
+	<InlineData(128, "Hue", 80, "NETSaturation", 1, 1, 255, 1)>
+	<InlineData(128, "NETHue", 120, "Saturation", 240, 0, 255, 0)>
+	<InlineData(0, "Saturation", 240, "NETBrightness", 0.5, 255, 0, 0)>
+	<InlineData(0, "NETSaturation", 1, "Brightness", 120, 255, 0, 0)>
+	Public Sub ValueTheColorCantShowIsKeptForTheOtherScale(ByVal grey As Integer, ByVal first As String, ByVal firstValue As Double, ByVal second As String, ByVal secondValue As Double, ByVal R As Integer, ByVal G As Integer, ByVal B As Integer)
+		Dim c As New ClColor
+		c.Color = Color.FromArgb(grey, grey, grey)
+		CallByName(c, first, CallType.Let, firstValue)
+		CallByName(c, second, CallType.Let, secondValue)
+		Assert.Equal({R, G, B}, {c.Red, c.Green, c.Blue})
+	End Sub
+
 	<Theory>
 	<InlineData(False, 80, 240, 120)>
 	<InlineData(True, 120, 1, 0.5)>

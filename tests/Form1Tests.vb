@@ -75,8 +75,11 @@ Public Class Form1Tests
 	Public Sub PaletteClickSetsHueAndSaturationKeepingBrightness()
 		Using f As New Form1
 			f.UDL.Value = 90
+			Dim shown As Image = f.PicPalette.Image
 			Raise(f.PicPalette, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 60, 40, 0))
 			AssertFields(f, 96, 175, 16, 60, 200, 90)
+			' The copy that showed the previous cross is released.
+			Assert.Throws(Of ArgumentException)(Function() shown.Width)
 		End Using
 	End Sub
 
