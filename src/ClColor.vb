@@ -31,9 +31,9 @@ Public Class ClColor
             m_Blue = m_Color.B
             ' Native hue is 0–360 and saturation and brightness are 0–1. CInt rounds to nearest,
             ' ties to even. Pure red (255,0,0) gives hue 0, saturation 240, brightness 120.
-            m_Hue = CInt(CDec(CDec(m_Color.GetHue) / CDec(360)) * CDec(240))
-            m_Saturation = CInt(CDec(m_Color.GetSaturation) * CDec(240))
-            m_Brightness = CInt(CDec(m_Color.GetBrightness) * CDec(240))
+            m_Hue = CInt(CDec(m_Color.GetHue) / 360 * 240)
+            m_Saturation = CInt(CDec(m_Color.GetSaturation) * 240)
+            m_Brightness = CInt(CDec(m_Color.GetBrightness) * 240)
             ' Greys have no hue, so GetHue yields 0 and both hue fields become 0 whenever R, G and
             ' B are equal.
             m_NETHue = m_Color.GetHue
@@ -84,7 +84,7 @@ Public Class ClColor
             ' native saturation and brightness keep their earlier values, and the 0–240 saturation
             ' and brightness stay as set rather than re-derived.
             m_Color = ModGen.ColorFromHSB(m_Hue, m_Saturation, m_Brightness, False)
-            m_NETHue = CDec(CDec(m_Hue / CDec(240)) * CDec(360))
+            m_NETHue = CDec(m_Hue) / 240 * 360
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -98,7 +98,7 @@ Public Class ClColor
         Set(ByVal Value As Integer)
             m_Saturation = Value
             m_Color = ModGen.ColorFromHSB(m_Hue, m_Saturation, m_Brightness, False)
-            m_NETSaturation = CDec(m_Saturation / CDec(240))
+            m_NETSaturation = CDec(m_Saturation) / 240
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -128,7 +128,7 @@ Public Class ClColor
             ' Builds from all three native fields, so they must already describe the current
             ' colour. Only the 0–240 saturation follows, from the value set, e.g. 0.5 gives 120.
             m_Color = ModGen.ColorFromHSB(CSng(m_NETHue), CSng(m_NETSaturation), CSng(m_NETBrightness), True)
-            m_Saturation = CInt(CDec(m_NETSaturation * CDec(240)))
+            m_Saturation = CInt(m_NETSaturation * 240)
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -142,7 +142,7 @@ Public Class ClColor
         Set(ByVal Value As Decimal)
             m_NETHue = Value
             m_Color = ModGen.ColorFromHSB(CSng(m_NETHue), CSng(m_NETSaturation), CSng(m_NETBrightness), True)
-            m_Hue = CInt(CDec(CDec(m_NETHue / CDec(360)) * CDec(240)))
+            m_Hue = CInt(m_NETHue / 360 * 240)
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -156,7 +156,7 @@ Public Class ClColor
         Set(ByVal Value As Decimal)
             m_NETBrightness = Value
             m_Color = ModGen.ColorFromHSB(CSng(m_NETHue), CSng(m_NETSaturation), CSng(m_NETBrightness), True)
-            m_Brightness = CInt(CDec(m_Color.GetBrightness) * CDec(240))
+            m_Brightness = CInt(CDec(m_Color.GetBrightness) * 240)
             m_Red = m_Color.R
             m_Green = m_Color.G
             m_Blue = m_Color.B
@@ -168,12 +168,12 @@ Public Class ClColor
             ' Each 0–240 field and its native twin come from the one input. With UseNETHSB, hue
             ' 180 gives 120; without it, hue 120 gives 180 and saturation 60 gives 0.25. IIf
             ' evaluates both arms every time.
-            m_Hue = CInt(IIf(UseNETHSB, CDec(CDec(Value.HR / CDec(360)) * CDec(240)), Value.HR))
-            m_Saturation = CInt(IIf(UseNETHSB, CDec(Value.SG * CDec(240)), Value.SG))
-            m_Brightness = CInt(IIf(UseNETHSB, CDec(Value.BB * CDec(240)), Value.BB))
-            m_NETHue = CDec(IIf(UseNETHSB, Value.HR, CDec(CDec(Value.HR / CDec(240)) * CDec(360))))
-            m_NETSaturation = CDec(IIf(UseNETHSB, Value.SG, CDec(Value.SG / CDec(240))))
-            m_NETBrightness = CDec(IIf(UseNETHSB, Value.BB, CDec(Value.BB / CDec(240))))
+            m_Hue = CInt(IIf(UseNETHSB, CDec(Value.HR / 360) * 240, Value.HR))
+            m_Saturation = CInt(IIf(UseNETHSB, CDec(Value.SG * 240), Value.SG))
+            m_Brightness = CInt(IIf(UseNETHSB, CDec(Value.BB * 240), Value.BB))
+            m_NETHue = CDec(IIf(UseNETHSB, Value.HR, CDec(Value.HR / 240) * 360))
+            m_NETSaturation = CDec(IIf(UseNETHSB, Value.SG, CDec(Value.SG / 240)))
+            m_NETBrightness = CDec(IIf(UseNETHSB, Value.BB, CDec(Value.BB / 240)))
             ' The raw input goes to ColorFromHSB with UseNETHSB, so its scale must match the flag.
             m_Color = ModGen.ColorFromHSB(CSng(Value.HR), CSng(Value.SG), CSng(Value.BB), UseNETHSB)
             m_Red = m_Color.R
