@@ -85,8 +85,7 @@ Public Class Form1
 					' Only values from 0 to &HFFFFFF, a plain 24-bit OLE color, are accepted.
 					' Anything else is dropped without an error.
 					If BGR > -1 And BGR <= 16777215 Then
-						Dim c1 As System.Drawing.Color = ColorTranslator.FromOle(BGR)
-						Me.LB.Items.Add(c1)
+						Me.LB.Items.Add(ColorTranslator.FromOle(BGR))
 					End If
 				End If
 			Next
@@ -172,7 +171,7 @@ Public Class Form1
 			If Y < 0 Then Y = 0
 			If Y > 240 Then Y = 240
 			Me.PicPointer.Location = New Point(0, Y)
-			Me.UDL.Value = CDec(240 - Me.PicPointer.Top)
+			Me.UDL.Value = 240 - Me.PicPointer.Top
 		End If
 	End Sub
 
@@ -311,9 +310,9 @@ Public Class Form1
 				Case "HSL Color"
 					' Hue is scaled from degrees into the 0..240 range used by the up-downs, so
 					' 180 degrees gives 120.
-					cString = CStr(CInt((c.GetHue / 360 * 240))) & ", " & CStr(CInt(c.GetSaturation * 240)) & ", " & CStr(CInt(c.GetBrightness * 240))
+					cString = CStr(CInt(c.GetHue / 360 * 240)) & ", " & CStr(CInt(c.GetSaturation * 240)) & ", " & CStr(CInt(c.GetBrightness * 240))
 				Case "HTML"
-					cString = CStr(ColorTranslator.ToHtml(c))
+					cString = ColorTranslator.ToHtml(c)
 				Case "Integer"
 					cString = CStr(ColorTranslator.ToOle(c))
 				Case "Red, Green, Blue"
@@ -406,7 +405,7 @@ Public Class Form1
 			Case "HSL Color"
 				Me.txtColor.Text = CStr(Me.UDH.Value) & ", " & CStr(Me.UDS.Value) & ", " & CStr(Me.UDL.Value)
 			Case "HTML"
-				Me.txtColor.Text = CStr(ColorTranslator.ToHtml(Me.PBColor.BackColor))
+				Me.txtColor.Text = ColorTranslator.ToHtml(Me.PBColor.BackColor)
 			Case "Integer"
 				Me.txtColor.Text = CStr(ColorTranslator.ToOle(Me.PBColor.BackColor))
 			Case "Red, Green, Blue"
@@ -432,8 +431,8 @@ Public Class Form1
 		zy = zy - 8
 		If zx < -8 Then zx = -8
 		If zy < -8 Then zy = -8
-		If zx > (232) Then zx = 232
-		If zy > (232) Then zy = 232
+		If zx > 232 Then zx = 232
+		If zy > 232 Then zy = 232
 
 		g.DrawIcon(I, zx, zy)
 		Me.PicPalette.Invalidate()
@@ -469,12 +468,12 @@ Public Class Form1
 
 	Private Sub cColor_ColorChange() Handles cColor.ColorChange
 		Me.DontUpdate = True
-		Me.UDH.Value = CDec(Me.cColor.Hue)
-		Me.UDS.Value = CDec(Me.cColor.Saturation)
-		Me.UDL.Value = CDec(Me.cColor.Brightness)
-		Me.UDR.Value = CDec(Me.cColor.Red)
-		Me.UDG.Value = CDec(Me.cColor.Green)
-		Me.UDB.Value = CDec(Me.cColor.Blue)
+		Me.UDH.Value = Me.cColor.Hue
+		Me.UDS.Value = Me.cColor.Saturation
+		Me.UDL.Value = Me.cColor.Brightness
+		Me.UDR.Value = Me.cColor.Red
+		Me.UDG.Value = Me.cColor.Green
+		Me.UDB.Value = Me.cColor.Blue
 		Me.PBColor.BackColor = Me.cColor.Color
 
 		Me.UpDateColorText()
